@@ -1,9 +1,7 @@
-Imports System.IO
 Imports System.Reflection
-Imports System.Windows.Forms
 
 ' The forms share one working folder and their default instances, so the tests run one at a time.
-<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>Drives the program's own forms, from a fresh working folder.</summary>
 Public Module Driver
@@ -43,14 +41,17 @@ Public Module Driver
         Return target.GetType().GetField(name, ANY_MEMBER).GetValue(target)
     End Function
 
-    ''' <summary>One tick of the main window's one-second timer.</summary>
-    Public Sub Tick(main As Form1)
-        Invoke(main.OneSecondTimer, "OnTick", EventArgs.Empty)
-        main.OneSecondTimer.Enabled = False
+    ''' <summary>Ticks of the main window's one-second timer; it grabs on the first and every ninth.</summary>
+    Public Sub Tick(main As Form1, Optional times As Integer = 1)
+        For i = 1 To times
+            Invoke(main.OneSecondTimer, "OnTick", EventArgs.Empty)
+            main.OneSecondTimer.Enabled = False
+        Next
     End Sub
 
     ''' <summary>
-    ''' Runs a job, answering each message box it shows with OK, and returns their texts.
+    ''' Runs a job, answering each message box it shows with OK, and returns their texts (Mono's
+    ''' message box holds its text in msgbox_text).
     ''' </summary>
     Public Function Answering(job As Action) As List(Of String)
         Dim texts As New List(Of String)
@@ -58,7 +59,7 @@ Public Module Driver
             AddHandler closer.Tick,
                 Sub()
                     For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                        texts.Add(box.Text)
+                        texts.Add(Field(box, "msgbox_text"))
                         box.DialogResult = DialogResult.OK
                     Next
                 End Sub
