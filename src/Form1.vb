@@ -285,8 +285,13 @@ Public Class Form1
 
         ' Deal with bad path in ini 
         If driveLetter Like "[A-Z]" Then
-            dRoot = New DriveInfo(driveLetter & ":")
-            If dRoot.IsReady Then
+            Try
+                dRoot = New DriveInfo(driveLetter & ":")
+            Catch ex As ArgumentException
+                ' Mono refuses a drive that is not there, where Windows gives one that is not ready.
+                dRoot = Nothing
+            End Try
+            If dRoot IsNot Nothing AndAlso dRoot.IsReady Then
                 freeSpace = dRoot.AvailableFreeSpace
                 If freeSpace = 0 Then
                     driveSizeStr = "0"
@@ -351,7 +356,7 @@ Public Class Form1
         Try
 
             ' Load Image file
-            imageFromFile = System.Drawing.Image.FromFile(fileNameAndPath)
+            imageFromFile = System.Drawing.Image.FromFile(System.IO.Path.GetFullPath(fileNameAndPath))
 
             ' Convert gif into bitmap
             SPECTRUM = decodeImage(imageFromFile)
@@ -583,7 +588,7 @@ Public Class Form1
             Me.graceLabel.Text = iniGrace
 
             Try
-                Me.WaterFallMain.Image.Save(".\logs\" & recmon4FileName)
+                Me.WaterFallMain.Image.Save(System.IO.Path.GetFullPath(".\logs\" & recmon4FileName))
                 ' Always save just latest alarm regardless of grace
                 Me.WaterFallMain.Image.Save("alarmlatest.bmp")
             Catch ex As Exception
@@ -623,7 +628,7 @@ Public Class Form1
     '  Mouse Move on Bitmap 
     Private Sub WaterFallMain_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles WaterFallMain.MouseMove
 
-        If IsNothing(SPECTRUM) Then
+        If IsNothing(SPECTRUM) OrElse Not New Rectangle(0, 0, SPECTRUM.Width, SPECTRUM.Height).Contains(e.Location) Then
             Exit Sub
         End If
 

@@ -132,7 +132,7 @@ Public Class Form2
         If (Dir(".\logs\" & fileName)) = "" Then
             Exit Sub
         Else
-            waterfallImage = Image.FromFile(".\logs\" & fileName)
+            waterfallImage = Image.FromFile(System.IO.Path.GetFullPath(".\logs\" & fileName))
             ReviewWaterFall.Image = waterfallImage
             ReviewWaterFall.Width = waterfallImage.Width
             ReviewWaterFall.Height = waterfallImage.Height

@@ -17,6 +17,12 @@ Public Module Driver
         Return folder
     End Function
 
+    ''' <summary>Starts the main window on a folder of waterfalls, with these md4.ini lines besides.</summary>
+    Public Function StartOn(waterfalls As String, ParamArray iniLines As String()) As Form1
+        NewWorkFolder({"WATERFALL_DIR=" & waterfalls & "/"}.Concat(iniLines).ToArray())
+        Return StartMainWindow()
+    End Function
+
     ''' <summary>Makes the main window as the application framework does at start, and shows it.</summary>
     Public Function StartMainWindow() As Form1
         Global.MD4.My.MyProject.Forms.Form1 = Nothing
@@ -35,6 +41,11 @@ Public Module Driver
     Public Function Invoke(target As Object, method As String, ParamArray args As Object()) As Object
         Return target.GetType().GetMethod(method, ANY_MEMBER).Invoke(target, args)
     End Function
+
+    ''' <summary>A click on a control, through its Click event.</summary>
+    Public Sub Click(control As Control)
+        Invoke(control, "OnClick", EventArgs.Empty)
+    End Sub
 
     ''' <summary>Reads a field that the tests can't reach.</summary>
     Public Function Field(target As Object, name As String) As Object

@@ -1,14 +1,13 @@
 Imports SdrWaterfall
 
-''' <summary>Grab, add a monitor and detection, on waterfalls from the SDR stand-in.</summary>
+''' <summary>Grab, monitors and detection, on waterfalls from the SDR stand-in.</summary>
 Public Class WaterfallTests
 
     ''' <summary>The pixel of 7150000 Hz on a 7100 kHz waterfall: 6 MHz over 1200 pixels from 4100000.</summary>
     Const SIGNAL_X As Integer = 610
 
-    Private Function StartOn(folder As String, ParamArray iniLines As String()) As Form1
-        NewWorkFolder({"WATERFALL_DIR=" & folder & "/"}.Concat(iniLines).ToArray())
-        Return StartMainWindow()
+    Private Function TodaysLog() As String()
+        Return File.ReadAllLines(Path.Combine("logs", Format(Now, "yyyy-MM-dd") & ".LOG"))
     End Function
 
     <Fact>
@@ -39,6 +38,9 @@ Public Class WaterfallTests
         Invoke(main.WaterFallMain, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, SIGNAL_X, 5, 0))
         Assert.Equal("7150000", main.TextRealtimeFreq.Text)
         Assert.Equal("255", main.TextRealtimePower.Text)
+        ' A move below the bitmap, as Mono sends when the box shrinks to a new waterfall, is ignored.
+        Invoke(main.WaterFallMain, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, SIGNAL_X, 300, 0))
+        Assert.Equal("7150000", main.TextRealtimeFreq.Text)
 
         main.TextBoxName.Text = "Meteor, west. scatter"
         Dim messages = Answering(Sub() Invoke(main.WaterFallMain, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, SIGNAL_X, 5, 0)))
@@ -51,18 +53,20 @@ Public Class WaterfallTests
     End Sub
 
     <Fact>
-    Public Sub DetectionLogsLongSignalsOnly()
+    Public Sub DetectionLogsLongSignalsOnceAGracePeriod()
         Dim waterfalls = NewWorkFolder()
         Program.WriteWaterfall(waterfalls, 7100, {"7150000:40", "9000000:5"})
         Dim main = StartOn(waterfalls)
         File.WriteAllLines("7100000.mon", {"7150000,50000,70,1,Long", "9000000,50000,70,1,Short", "1000000,50000,70,1,Below"})
-        Tick(main, 18)
+        Tick(main, 10)
         Assert.Empty(main.RecentBox1.Items)
-        Answering(Sub() Tick(main))
+        Answering(Sub() Tick(main, 9))
 
-        Dim log = File.ReadAllLines(Path.Combine("logs", Format(Now, "yyyy-MM-dd") & ".LOG"))
+        Dim log = TodaysLog()
         Assert.Single(log)
         Assert.Matches("^[^,]+,7150000,4,MD4_\d{8}_\d{6}Z_7100kHz_W\.bmp,Long$", log(0))
+        Assert.True(File.Exists(Path.Combine("logs", log(0).Split(","c)(3))))
+        Assert.True(File.Exists("alarmlatest.bmp"))
         Assert.Single(main.RecentBox1.Items)
         Assert.EndsWith("Long 7150000", main.RecentBox1.Items(0))
         Dim rows = main.MonitorListBox.Items.Cast(Of String)().ToArray()
@@ -70,6 +74,37 @@ Public Class WaterfallTests
         Assert.EndsWith("0" & vbTab & vbTab & "Short", rows(1))
         Assert.EndsWith("Out of Range" & vbTab & "Below", rows(2))
         Assert.Equal(Color.Yellow.ToArgb(), CType(main.WaterFallMain.Image, Bitmap).GetPixel(SIGNAL_X, 95).ToArgb())
+        Assert.Equal("300", main.graceLabel.Text)
+
+        ' Within the grace period the next detection is marked but not logged.
+        Tick(main, 9)
+        Assert.Single(TodaysLog())
+        Assert.Single(main.RecentBox1.Items)
+        Assert.Contains("Long Signal Detected", main.MonitorListBox.Items(0))
+    End Sub
+
+    <Fact>
+    Public Sub NewLOLoadsItsMonitorsSkipsTwoWaterfallsAndResetsGrace()
+        Dim waterfalls = NewWorkFolder()
+        Dim first = Program.WriteWaterfall(waterfalls, 7100, {"7150000:40"})
+        Dim main = StartOn(waterfalls, "RESET_GRACE_ON_LO_CHANGE=TRUE")
+        File.WriteAllLines("7100000.mon", {"7150000,50000,70,1,Seven"})
+        File.WriteAllLines("3500000.mon", {"3550000,50000,70,1,Three"})
+        Answering(Sub() Tick(main, 19))
+        Assert.Single(main.RecentBox1.Items)
+        Assert.Equal("300", main.graceLabel.Text)
+
+        File.Delete(first)
+        Program.WriteWaterfall(waterfalls, 3500, {"3550000:40"})
+        Tick(main, 9)
+        Assert.Single(main.MonitorListBox.Items)
+        Assert.EndsWith("Three", main.MonitorListBox.Items(0))
+        Assert.EndsWith("| Waterfall ignored LO just changed", main.Text)
+        Assert.Equal("0", main.graceLabel.Text)
+        Tick(main, 9)
+        Assert.Single(main.RecentBox1.Items)
+        Answering(Sub() Tick(main, 9))
+        Assert.EndsWith("Three 3550000", main.RecentBox1.Items(1))
     End Sub
 
 End Class
