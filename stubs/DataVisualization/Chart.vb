@@ -110,9 +110,9 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                         g.FillRectangle(barBrush, left, plot.Bottom - height, barWidth, height)
                         If series.IsValueShownAsLabel Then
                             Dim text = value.ToString()
-                            Dim font = If(series.Font, Me.Font)
-                            Dim size = g.MeasureString(text, font)
-                            g.DrawString(text, font, valueBrush, left + (barWidth - size.Width) / 2, plot.Bottom - height - size.Height)
+                            Dim labelFont = If(series.Font, Font)
+                            Dim size = g.MeasureString(text, labelFont)
+                            g.DrawString(text, labelFont, valueBrush, left + (barWidth - size.Width) / 2, plot.Bottom - height - size.Height)
                         End If
                     Next
                 End Using
