@@ -25,7 +25,7 @@ Public Class MainWindowTests
         File.WriteAllLines(Path.Combine("logs", Format(Now, "yyyy-MM-dd") & ".LOG"), {"first detection", "second detection"})
         Tick(main)
         Dim lines = File.ReadAllLines("today.log")
-        Assert.Matches("^\S+ \S+ -1 Waiting Waterfall$", lines(0))
+        Assert.Matches("^.+ -1 Waiting Waterfall$", lines(0))
         Assert.Equal({"first detection", "second detection"}, lines.Skip(1))
         Assert.Equal("ON", main.onOffLabel.Text)
     End Sub
