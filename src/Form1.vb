@@ -483,7 +483,8 @@ Public Class Form1
             ' Check Start and Stop Pixel are low
             Try
                 ' pixelStopX is the lower-frequency edge and pixelStartX the upper one, both
-                ' clipped to the image. A band wholly left of the image clips both to 0.
+                ' clipped to the image. A band wholly left of the image clips both to 0, one wholly
+                ' right clips both to the last column.
                 pixelStartX = convertFreqToPixel(monitors(counter).freq)
                 pixelStopX = spectrumXPixelClip(convertFreqToPixel(monitors(counter).freq - monitors(counter).filterWidth / 2))
                 pixelStartX = spectrumXPixelClip(convertFreqToPixel(monitors(counter).freq + monitors(counter).filterWidth / 2))
@@ -492,9 +493,9 @@ Public Class Form1
                 pixelStartX = 0
             End Try
 
-            ' Both edges at 0 mean the band is off the image or the conversion threw. Nothing is
-            ' scanned or marked then.
-            If pixelStopX = 0 And pixelStartX = 0 Then
+            ' Both edges at 0 or both at the last column mean the band is off the image or the
+            ' conversion threw. Nothing is scanned or marked then.
+            If pixelStopX = pixelStartX And (pixelStartX = 0 Or pixelStartX = SPECTRUM.Width - 1) Then
                 monitors(counter).rxStatus = "Out of Range"
             Else
 

@@ -57,7 +57,7 @@ Public Class WaterfallTests
         Dim waterfalls = NewWorkFolder()
         Program.WriteWaterfall(waterfalls, 7100, {"7150000:40", "9000000:5"})
         Dim main = StartOn(waterfalls)
-        File.WriteAllLines("7100000.mon", {"7150000,50000,70,1,Long", "9000000,50000,70,1,Short", "1000000,50000,70,1,Below"})
+        File.WriteAllLines("7100000.mon", {"7150000,50000,70,1,Long", "9000000,50000,70,1,Short", "1000000,50000,70,1,Below", "25000000,50000,70,1,Above"})
         Tick(main, 10)
         Assert.Empty(main.RecentBox1.Items)
         Answering(Sub() Tick(main, 9))
@@ -73,6 +73,7 @@ Public Class WaterfallTests
         Assert.EndsWith("4" & vbTab & "Long Signal Detected" & vbTab & "Long", rows(0))
         Assert.EndsWith("0" & vbTab & vbTab & "Short", rows(1))
         Assert.EndsWith("Out of Range" & vbTab & "Below", rows(2))
+        Assert.EndsWith("Out of Range" & vbTab & "Above", rows(3))
         Assert.Equal(Color.Yellow.ToArgb(), CType(main.WaterFallMain.Image, Bitmap).GetPixel(SIGNAL_X, 95).ToArgb())
         Assert.Equal("300", main.graceLabel.Text)
 
