@@ -518,7 +518,7 @@ Public Class Form1
                             If (pixelStartX - pixelStopX) = 0 Then
                                 averageValue = sampledValue
                             Else
-                                averageValue = sampledValue / (pixelStartX - pixelStopX)
+                                averageValue = sampledValue / (pixelStartX - pixelStopX + 1)
                             End If
 
                             ' Each row above the white line gets red edge marks when its average

@@ -78,39 +78,39 @@ Public Class Form2
                 hourTotals(i) = 0
             Next
             Dim time_label As String = ""
-            Dim readFile As New System.IO.StreamReader(".\logs\" & fileName)
-            While readFile.Peek <> -1
-                line = readFile.ReadLine
-                line_array = Split(line, ",")
+            Using readFile As New System.IO.StreamReader(".\logs\" & fileName)
+                While readFile.Peek <> -1
+                    line = readFile.ReadLine
+                    line_array = Split(line, ",")
 
-                ' Field 3 is the waterfall image file name, so every line needs at least four
-                ' comma-separated fields.
-                line_LO = Form1.getLOFromFileName(line_array(3))
+                    ' Field 3 is the waterfall image file name, so every line needs at least four
+                    ' comma-separated fields.
+                    line_LO = Form1.getLOFromFileName(line_array(3))
 
-                If ComboBox2.Text = "" Or ComboBox2.Text = "All" Or ComboBox2.Text = line_LO Then
-                    If line_array.Length = 5 Then
-                        ListBox1.Items.Add(line_array(0) & vbTab & line_array(1) & vbTab & line_array(2) & vbTab & line_array(3) & vbTab & line_array(4))
-                    Else
-                        ListBox1.Items.Add(line_array(0) & vbTab & line_array(1) & vbTab & line_array(2) & vbTab & line_array(3))
+                    If ComboBox2.Text = "" Or ComboBox2.Text = "All" Or ComboBox2.Text = line_LO Then
+                        If line_array.Length = 5 Then
+                            ListBox1.Items.Add(line_array(0) & vbTab & line_array(1) & vbTab & line_array(2) & vbTab & line_array(3) & vbTab & line_array(4))
+                        Else
+                            ListBox1.Items.Add(line_array(0) & vbTab & line_array(1) & vbTab & line_array(2) & vbTab & line_array(3))
 
+                        End If
+
+                        ' Only consecutive lines with the same timestamp field are counted once. For
+                        ' example, times A, A, B add 2 to the totals, but A, B, A add 3.
+                        If time_label <> line_array(0) Then
+                            line_date = CDate(line_array(0))
+
+                            hourTotals(Hour(line_date)) += 1
+                            time_label = line_array(0)
+                        End If
                     End If
+                    ' This runs outside the filter, so the LO combo still offers every LO in the file
+                    ' while one is selected.
+                    addLO(line_LO)
 
-                    ' Only consecutive lines with the same timestamp field are counted once. For
-                    ' example, times A, A, B add 2 to the totals, but A, B, A add 3.
-                    If time_label <> line_array(0) Then
-                        line_date = CDate(line_array(0))
+                End While
 
-                        hourTotals(Hour(line_date)) += 1
-                        time_label = line_array(0)
-                    End If
-                End If
-                ' This runs outside the filter, so the LO combo still offers every LO in the file
-                ' while one is selected.
-                addLO(line_LO)
-
-            End While
-
-            readFile.Close()
+            End Using
             populateLOFilterCombo(ComboBox2.Text)
             enableButtons()
 
@@ -133,6 +133,7 @@ Public Class Form2
             Exit Sub
         Else
             waterfallImage = Image.FromFile(System.IO.Path.GetFullPath(".\logs\" & fileName))
+            ReviewWaterFall.Image?.Dispose()
             ReviewWaterFall.Image = waterfallImage
             ReviewWaterFall.Width = waterfallImage.Width
             ReviewWaterFall.Height = waterfallImage.Height
@@ -146,6 +147,7 @@ Public Class Form2
             ' The reference image is looked up in the working directory, not in the logs folder.
             If (Dir(ref_filename)) <> "" Then
                 image_Ref = Image.FromFile(ref_filename)
+                RefWaterFall.Image?.Dispose()
                 RefWaterFall.Image = image_Ref
                 ' Only the width is matched to the waterfall so the columns line up. The height
                 ' stays as the designer set it.
@@ -153,6 +155,7 @@ Public Class Form2
 
 
             Else
+                RefWaterFall.Image?.Dispose()
                 RefWaterFall.Image = Nothing
 
 
@@ -177,13 +180,13 @@ Public Class Form2
     Private Sub ComboBox1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
         Me.loadLog(ComboBox1.Text)
-        ListBox1.SelectedIndex = 0
+        If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = 0
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ' A filter change rereads the whole log file.
         Me.loadLog(ComboBox1.Text)
-        ListBox1.SelectedIndex = 0
+        If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = 0
     End Sub
 
     Private Sub closeButton_Click(sender As System.Object, e As System.EventArgs) Handles closeButton.Click
@@ -206,6 +209,8 @@ Public Class Form2
         If split_line.Length = 5 Then
 
             LabelName.Text = split_line(4)
+        Else
+            LabelName.Text = ""
         End If
 
     End Sub
@@ -221,7 +226,7 @@ Public Class Form2
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        If ListBox1.SelectedIndex = 0 Then
+        If ListBox1.SelectedIndex <= 0 Then
             MsgBox("At start")
             Exit Sub
         Else
@@ -233,7 +238,7 @@ Public Class Form2
         ListBox1.SelectedIndex = (ListBox1.Items.Count - 1)
     End Sub
     Private Sub Button3_Click_1(sender As System.Object, e As System.EventArgs) Handles Button3.Click
-        ListBox1.SelectedIndex = 0
+        If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = 0
     End Sub
     ''' <summary>
     ''' The buttons start disabled in the designer and are enabled once a log has loaded.

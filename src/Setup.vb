@@ -5,20 +5,18 @@ Public Class Setup
         Dim deleteFlag As Boolean
         Dim resetFlag As Boolean
 
-        ' The saved path always ends with a backslash. An empty box gives Mid$ a start of zero,
-        ' which throws.
-        If Mid$(pathToHDSDR.Text, Len(pathToHDSDR.Text), 1) <> "\" Then
+        ' The saved path always ends with a backslash. An empty box is saved as "\".
+        If Strings.Right(pathToHDSDR.Text, 1) <> "\" Then
             pathToHDSDR.Text = pathToHDSDR.Text & "\"
 
         End If
 
 
 
-        ' Non-numeric text throws on this conversion, before md4.ini is opened, so nothing is
-        ' saved or passed on.
-        Dim waterfallDuration As Integer = TextWaterfallDuration.Text
-        Dim spectrumBandwidth As Integer = TextBandwidth.Text
-        Dim alertGrace As Integer = TextGrace.Text
+        ' Empty or non-numeric text counts as 0, so it is reset below like any out-of-range value.
+        Dim waterfallDuration As Integer = If(IsNumeric(TextWaterfallDuration.Text), TextWaterfallDuration.Text, "0")
+        Dim spectrumBandwidth As Integer = If(IsNumeric(TextBandwidth.Text), TextBandwidth.Text, "0")
+        Dim alertGrace As Integer = If(IsNumeric(TextGrace.Text), TextGrace.Text, "0")
 
         ' Out-of-range values are reset and written back to the text boxes, because the file and
         ' updateSettings read the boxes, not these variables.

@@ -19,8 +19,10 @@ Public Class ReviewTests
         Dim main = StartMainWindow()
         File.WriteAllLines(Path.Combine("logs", "2026-03-14.LOG"), {Detection(3, 10, 7150000, 7100), Detection(3, 40, 7160000, 7100), Detection(5, 20, 3600000, 3500)})
         File.WriteAllText(Path.Combine("logs", "notes.txt"), "")
+        File.WriteAllText(Path.Combine("logs", "2026-03-13.LOG"), "")
+        File.SetLastWriteTime(Path.Combine("logs", "2026-03-13.LOG"), New Date(2026, 3, 13))
         Dim review = OpenReview(main)
-        Assert.Equal({"2026-03-14.LOG"}, review.ComboBox1.Items.Cast(Of String)())
+        Assert.Equal({"2026-03-14.LOG", "2026-03-13.LOG"}, review.ComboBox1.Items.Cast(Of String)())
         review.ComboBox1.SelectedIndex = 0
         Return review
     End Function
@@ -41,6 +43,12 @@ Public Class ReviewTests
         Assert.Equal("3500000", review.LabelLO.Text)
         Assert.Equal("3600000", review.LabelFreq.Text)
         Assert.Equal("Meteor", review.LabelName.Text)
+
+        ' A day without detections lists none, and Top and Previous stay at its start.
+        review.ComboBox1.SelectedIndex = 1
+        Assert.Empty(review.ListBox1.Items)
+        Click(review.Button3)
+        Assert.Equal({"At start"}, Answering(Sub() Click(review.Button1)))
     End Sub
 
     <Fact>

@@ -14,6 +14,12 @@ Public Class SetupTests
         Assert.Equal("60", setup.TextGrace.Text)
         Assert.False(setup.CheckBox1.Checked)
 
+        ' An empty path and a value that is no number are saved as "\" and the default.
+        setup.pathToHDSDR.Text = ""
+        setup.TextWaterfallDuration.Text = "nine"
+        Assert.Equal({"Saved to md4.ini"}, Answering(Sub() Click(setup.Button1)))
+        Assert.Equal({"WATERFALL_DIR=\", "WATERFALL_DURATION=9"}, File.ReadAllLines("md4.ini").Take(2))
+
         ' The path is saved ending with "\", which the next grab must still open.
         setup.pathToHDSDR.Text = waterfalls
         setup.TextWaterfallDuration.Text = "0"

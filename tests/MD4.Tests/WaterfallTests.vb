@@ -57,7 +57,7 @@ Public Class WaterfallTests
         Dim waterfalls = NewWorkFolder()
         Program.WriteWaterfall(waterfalls, 7100, {"7150000:40", "9000000:5"})
         Dim main = StartOn(waterfalls)
-        File.WriteAllLines("7100000.mon", {"7150000,50000,70,1,Long", "9000000,50000,70,1,Short", "1000000,50000,70,1,Below", "25000000,50000,70,1,Above"})
+        File.WriteAllLines("7100000.mon", {"7150000,50000,70,1,Long", "9000000,50000,70,1,Short", "1000000,50000,70,1,Below", "25000000,50000,70,1,Above", "7150000,30000,200,1,Under"})
         Tick(main, 10)
         Assert.Empty(main.RecentBox1.Items)
         Answering(Sub() Tick(main, 9))
@@ -74,6 +74,8 @@ Public Class WaterfallTests
         Assert.EndsWith("0" & vbTab & vbTab & "Short", rows(1))
         Assert.EndsWith("Out of Range" & vbTab & "Below", rows(2))
         Assert.EndsWith("Out of Range" & vbTab & "Above", rows(3))
+        ' Five band columns at 255 and two of noise average under 200, over all seven columns.
+        Assert.EndsWith("0" & vbTab & vbTab & "Under", rows(4))
         Assert.Equal(Color.Yellow.ToArgb(), CType(main.WaterFallMain.Image, Bitmap).GetPixel(SIGNAL_X, 95).ToArgb())
         Assert.Equal("300", main.graceLabel.Text)
 
