@@ -711,7 +711,7 @@ Public Class Form1
     End Sub
 
     '  Delete Freq in Monitor 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles DeleteButton.Click
+    Private Sub DeleteButton_Click(sender As System.Object, e As System.EventArgs) Handles DeleteButton.Click
 
         ' Only marks the entry. It is left out by saveFreqList and gone after the next reload.
         monitors(MonitorListBox.SelectedIndex).freq = -1
@@ -722,14 +722,14 @@ Public Class Form1
     End Sub
 
     '  Select in Monitor 
-    Private Sub ListBox1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles MonitorListBox.SelectedIndexChanged
+    Private Sub MonitorListBox_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles MonitorListBox.SelectedIndexChanged
 
         Me.DeleteButton.Enabled = True
 
     End Sub
 
     '  Delete ALL Freqs in Monitor 
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles DeleteALLButton.Click
+    Private Sub DeleteALLButton_Click(sender As System.Object, e As System.EventArgs) Handles DeleteALLButton.Click
 
         lastMonitor = 0
 
