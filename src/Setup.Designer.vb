@@ -33,7 +33,7 @@ Partial Class Setup
         Me.Label7 = New System.Windows.Forms.Label()
         Me.TextBandwidth = New System.Windows.Forms.TextBox()
         Me.pathToHDSDR = New System.Windows.Forms.TextBox()
-        Me.DeleteButton = New System.Windows.Forms.Button()
+        Me.closeButton = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
@@ -159,14 +159,14 @@ Partial Class Setup
         Me.pathToHDSDR.TabIndex = 59
         Me.pathToHDSDR.Text = "C:\Users\Observer\Documents\HDSDR\"
         '
-        'DeleteButton
+        'closeButton
         '
-        Me.DeleteButton.Location = New System.Drawing.Point(589, 235)
-        Me.DeleteButton.Name = "DeleteButton"
-        Me.DeleteButton.Size = New System.Drawing.Size(105, 23)
-        Me.DeleteButton.TabIndex = 60
-        Me.DeleteButton.Text = "Close"
-        Me.DeleteButton.UseVisualStyleBackColor = True
+        Me.closeButton.Location = New System.Drawing.Point(589, 235)
+        Me.closeButton.Name = "closeButton"
+        Me.closeButton.Size = New System.Drawing.Size(105, 23)
+        Me.closeButton.TabIndex = 60
+        Me.closeButton.Text = "Close"
+        Me.closeButton.UseVisualStyleBackColor = True
         '
         'Button1
         '
@@ -223,7 +223,7 @@ Partial Class Setup
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.DeleteButton)
+        Me.Controls.Add(Me.closeButton)
         Me.Controls.Add(Me.pathToHDSDR)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label5)
@@ -251,7 +251,7 @@ Partial Class Setup
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents TextBandwidth As System.Windows.Forms.TextBox
     Friend WithEvents pathToHDSDR As System.Windows.Forms.TextBox
-    Friend WithEvents DeleteButton As System.Windows.Forms.Button
+    Friend WithEvents closeButton As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox

@@ -70,7 +70,7 @@ Public Class Setup
         Form1.updateSettings(TextGrace.Text, TextBandwidth.Text, TextWaterfallDuration.Text, pathToHDSDR.Text, deleteFlag, resetFlag)
     End Sub
 
-    Private Sub DeleteButton_Click(sender As Object, e As EventArgs) Handles DeleteButton.Click
+    Private Sub closeButton_Click(sender As Object, e As EventArgs) Handles closeButton.Click
         Close()
     End Sub
 

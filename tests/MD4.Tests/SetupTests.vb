@@ -40,7 +40,7 @@ Public Class SetupTests
         Dim applied = settings.Select(Function(name) Field(main, name)).ToArray()
         Assert.Equal(New Object() {waterfalls & "\", "9", "6000000", "300", True, True}, applied)
 
-        Click(setup.DeleteButton)
+        Click(setup.closeButton)
         Assert.False(setup.Visible)
         Dim restarted = StartMainWindow()
         Assert.Equal(applied, settings.Select(Function(name) Field(restarted, name)))
