@@ -40,10 +40,10 @@ Public Class Form2
     Private Sub loadLogs()
         Dim DirS As IO.DirectoryInfo = New IO.DirectoryInfo(".\logs\")
         Dim i As IO.FileInfo
-        Dim FilesSortedNewestFirst = From File In DirS.GetFiles Order By File.LastWriteTime
+        Dim FilesSortedOldestFirst = From File In DirS.GetFiles Order By File.LastWriteTime
         ' The query sorts oldest first by LastWriteTime, so Reverse lists the newest log at the
         ' top.
-        For Each i In FilesSortedNewestFirst.Reverse
+        For Each i In FilesSortedOldestFirst.Reverse
             If Mid(i.Name, 1, 1) = "2" And InStr(i.Name, ".LOG") > 0 Then
                 ComboBox1.Items.Add(i.Name)
             End If
@@ -121,7 +121,7 @@ Public Class Form2
         End If
     End Sub
 
-    Private Sub loadWaterFallIntoMainWindow(ByVal fileName As String)
+    Private Sub loadWaterFallIntoReviewWindow(ByVal fileName As String)
 
         Dim image_Ref As Image
         Dim waterfallImage As Image
@@ -199,7 +199,7 @@ Public Class Form2
         ' The list text was joined with tabs in loadLog. Index 3 is the image file and index 4 is
         ' the optional name.
         split_line = Split(ListBox1.Text, vbTab)
-        Me.loadWaterFallIntoMainWindow(split_line(3))
+        Me.loadWaterFallIntoReviewWindow(split_line(3))
 
         LabelDT.Text = split_line(0)
 
