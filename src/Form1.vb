@@ -257,7 +257,6 @@ Public Class Form1
     Public Function getLOFromFileName(fileName As String)
 
         Dim tmp As String
-        Dim result
 
         ' The file name needs at least four "_"-separated tokens, or this throws.
         Dim tokens() As String = Split(fileName, "_")
@@ -266,9 +265,7 @@ Public Class Form1
         ' Remove KHz as we will want to deal with numbers later
         tmp = Replace(tmp, "kHz", "000")
         ' Example: a token of "7100kHz" becomes "7100000", in Hz.
-        result = tmp
-
-        Return result
+        Return tmp
 
     End Function
 
@@ -446,12 +443,10 @@ Public Class Form1
     Private Function convertFreqToPixel(ByVal freq As Long)
 
         Dim pixelX As Long
-        Dim freq2 As Long
 
-        freq2 = freq - spectrumFreqFrom
         ' Not clipped; callers clip. Example: from 4100000 at 5000 Hz per pixel puts 7150000 at
         ' pixel 610.
-        pixelX = freq2 / spectrumHzPerPixelX
+        pixelX = (freq - spectrumFreqFrom) / spectrumHzPerPixelX
 
         convertFreqToPixel = pixelX
 
@@ -460,7 +455,6 @@ Public Class Form1
     ' Detect Algo here
     Private Sub detectSignals()
 
-        Dim analyseLineY As Long
         Dim scanLineX As Long
         Dim scanLineY As Long
         Dim pixelStartX As Long
@@ -469,10 +463,8 @@ Public Class Form1
         Dim sampledValue As Long
         Dim averageValue As Long
         Dim ActiveFlag As Boolean
-        Dim statusMsg As String
         Dim recmon4FileName As String
 
-        statusMsg = ""
         ActiveFlag = False
 
         ' The marked image is saved under logs with the HDSDR_ prefix swapped for MD4_, so its
